@@ -1,4 +1,4 @@
-Module utilityroutines
+Public Module utilityroutines
 
     Public Function distance(ByVal lat1, ByVal lon1, ByVal lat2, ByVal lon2, ByVal unit) As Object
 
