@@ -9,9 +9,6 @@ Public Module utilityroutines
         Dim dlat1 As Double = Math.PI * (lat1 / 180) 'Latitude of airport in radians!
         Dim dlat2 As Double = Math.PI * (lat2 / 180)
 
-        Dim dlon1 As Double = Math.PI * (lon1 / 180) 'Longitude of airport in radians!
-        Dim dlon2 As Double = Math.PI * (lon2 / 180)
-
 
         theta = lon1 - lon2
         Dim dtheta As Double = Math.PI * (theta / 180)
